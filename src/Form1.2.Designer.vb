@@ -1,0 +1,51 @@
+Partial Class Form1
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents FolderBrowserDialog1 As FolderBrowserDialog
+    Friend WithEvents LogInThemeContainer1 As LogInThemeContainer
+    Friend WithEvents LogInLabel4 As LogInLabel
+    Friend WithEvents LetsPlay As Timer
+    Friend WithEvents KeyGroupBox As LogInGroupBox
+    Friend WithEvents LogInButton2 As LogInButton
+    Friend WithEvents UserAccountKey As LogInUserTextBox
+    Friend WithEvents ServerOptionsStrip As ToolStrip
+    Friend WithEvents LogInButton4 As LogInButton
+    Friend WithEvents LogInButton3 As LogInButton
+    Friend WithEvents BackgroundWorker1 As System.ComponentModel.BackgroundWorker
+    Friend WithEvents BackgroundWorker2 As System.ComponentModel.BackgroundWorker
+    Friend WithEvents BackgroundWorker3 As System.ComponentModel.BackgroundWorker
+    Friend WithEvents BackgroundWorker4 As System.ComponentModel.BackgroundWorker
+    Friend WithEvents BackgroundWorker5 As System.ComponentModel.BackgroundWorker
+    Friend WithEvents BackgroundWorker6 As System.ComponentModel.BackgroundWorker
+    Friend WithEvents BackgroundWorker7 As System.ComponentModel.BackgroundWorker
+    Friend WithEvents BackgroundWorker8 As System.ComponentModel.BackgroundWorker
+    Friend WithEvents DownloadGameWorker As System.ComponentModel.BackgroundWorker
+    Friend WithEvents NotifyIcon1 As NotifyIcon
+    Friend WithEvents LauncherIconContextMenu As ContextMenuStrip
+    Friend WithEvents ExitApplicationToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents GameSpy As Timer
+    Friend WithEvents GameSpyToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator2 As ToolStripSeparator
+    Friend WithEvents GameSpyToolStripMenuItem1 As ToolStripMenuItem
+    Friend WithEvents StartToolStripMenuItem1 As ToolStripMenuItem
+    Friend WithEvents StopToolStripMenuItem1 As ToolStripMenuItem
+    Friend WithEvents DebugToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents OnToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents OffToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ServerCapacity As ToolStripLabel
+    Friend WithEvents UpdateCapacity As WebBrowser
+    Friend WithEvents DiscordRPC As Timer
+    Friend WithEvents TermsAndConditionsPanel As Panel
+    Friend WithEvents TermsAndConditionsPopUp As LogInGroupBox
+    Friend WithEvents ToolStripSeparator3 As ToolStripSeparator
+    Friend WithEvents AppOptionsStrip As ToolTip
+    Friend WithEvents TimerGameRestart As Timer
+    Friend WithEvents DiscordButton As ToolStripButton
+    Friend WithEvents AppSettings As WebBrowser
+    Friend WithEvents gameversion As LogInLabel
+    Friend WithEvents UpdateAvailable As Label
+    Friend WithEvents WaitGameVersion As Timer
+    Friend WithEvents ServerInfoDebug As Label
+    Friend WithEvents ServerErrorPanel As Panel
+    Friend WithEvents RetryDodgeErrors As LogInButton
+End Class

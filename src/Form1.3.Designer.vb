@@ -1,0 +1,54 @@
+Partial Class Form1
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents AppServerStatusLabel As LogInLabel
+    Friend WithEvents PasswordRequirementPanel As LogInGroupBox
+    Friend WithEvents LogInLabel5 As LogInLabel
+    Friend WithEvents SecurePassTextBox As LogInPassTextBox
+    Friend WithEvents PasswordSecurityToolTip As ToolTip
+    Friend WithEvents LogInButton5 As LogInButton
+    Friend WithEvents EditPassButton As LogInButton
+    Friend WithEvents PictureBox1 As PictureBox
+    Friend WithEvents FolderButtonToolTip As ToolTip
+    Friend WithEvents ServerInfo As Microsoft.Web.WebView2.WinForms.WebView2
+    Friend WithEvents PopulationPollTimer As Timer
+    Friend WithEvents GameToolBar As Panel
+    Friend WithEvents SettingsCog As PictureBox
+    Friend WithEvents ProgressBar1 As ProgressBar
+    Friend WithEvents OpenGameToolBar As Timer
+    Friend WithEvents ToolTip1 As ToolTip
+    Friend WithEvents ToolTip2 As ToolTip
+    Friend WithEvents BugButton As PictureBox
+    Friend WithEvents ToolTip3 As ToolTip
+    Friend WithEvents AchievementTimer As Timer
+    Friend WithEvents waitforlogin As Timer
+    Friend WithEvents loginstate As WebBrowser
+    Friend WithEvents DiscordOauth As Panel
+    Friend WithEvents LogInLabel1 As LogInLabel
+    Friend WithEvents PictureBox2 As PictureBox
+    Friend WithEvents ToolStripMenuItem1 As ToolStripMenuItem
+    Friend WithEvents LogInLabel2 As LogInLabel
+    Friend WithEvents Btn7 As LogInButton
+    Friend WithEvents Btn3 As LogInButton
+    Friend WithEvents Btn2 As LogInButton
+    Friend WithEvents Btn1 As LogInButton
+    Friend WithEvents Btn6 As LogInButton
+    Friend WithEvents Btn5 As LogInButton
+    Friend WithEvents Btn4 As LogInButton
+    Friend WithEvents Btn9 As LogInButton
+    Friend WithEvents Btn8 As LogInButton
+    Friend WithEvents Btn0 As LogInButton
+    Friend WithEvents MySecurePin As LogInLabel
+    Friend WithEvents LogInButton1 As LogInButton
+    Friend WithEvents PlayButton As LogInPlayButtonWithProgress
+    Friend WithEvents RPCv2 As System.Windows.Forms.Timer
+    Friend WithEvents WorldServerErrorHandler As Panel
+    Friend WithEvents LogInButton6 As LogInButton
+    Friend WithEvents LogInLabel3 As LogInLabel
+    Friend WithEvents Label1 As Label
+    Friend WithEvents RetryDatabaseButton As LogInButton
+    Friend WithEvents Loader As LogInLabel
+    Friend WithEvents WaitCheckForGame As Timer
+    Friend WithEvents ContextMenuStrip1 As ContextMenuStrip
+    Friend WithEvents LocateGameFilesToolStripMenuItem As ToolStripMenuItem
+End Class
