@@ -26,20 +26,20 @@ Partial Public Class Form1
     Dim serverInfoWebViewInitialized As Boolean = False
     Dim isDownloading As Boolean = False
     Dim isExtracting As Boolean = False
-    Dim isGameRunning As Boolean = False
+    Friend isGameRunning As Boolean = False
     Dim setuprequired As Boolean = False
 
     ''' <summary>
     ''' The process list is sampled once at construction; gameRunningNow does not update by itself.
     ''' </summary>
-    Dim H1Z1() As Process = Process.GetProcessesByName("H1Z1")
+    Friend H1Z1() As Process = Process.GetProcessesByName("H1Z1")
     Dim gameRunningNow As Boolean = H1Z1.Length > 0
     Dim serverPopulationFailed As Boolean = False
     Dim populationRetrying As Boolean = False
     Dim populationRetryPending As Boolean = False
     Dim populationRequestActive As Boolean = False
     Dim maintenance As Boolean = False
-    Dim AudioPlaying As Boolean = False
+    Friend AudioPlaying As Boolean = False
     Dim CurrentPopulation As String = ""
     Dim isAppUpdating As Boolean = False
     Dim LoggedIn As Boolean = False
@@ -392,6 +392,54 @@ Partial Public Class Form1
     End Sub
 
     ''' <summary>
+    ''' Asks the Discord desktop client, over the first IPC pipe that answers, for an authorization
+    ''' code for this application. A refusal by the user ends in OperationCanceledException.
+    ''' </summary>
+    Private Function CaptureDiscordDesktopAccessCode(clientId As String) As String
+        For pipeNumber As Integer = 0 To 9
+            Using pipe As New System.IO.Pipes.NamedPipeClientStream(".", "discord-ipc-" & pipeNumber, System.IO.Pipes.PipeDirection.InOut)
+                Try
+                    pipe.Connect(500)
+                Catch ex As Exception When TypeOf ex Is TimeoutException OrElse TypeOf ex Is IOException
+                    Continue For
+                End Try
+
+                SendDiscordIpcPacket(pipe, 0, New Newtonsoft.Json.Linq.JObject From {{"v", 1}, {"client_id", clientId}}.ToString())
+                Dim ready As String = ReadDiscordIpcPacket(pipe)
+                If Not ready.Contains("""READY""") Then
+                    Throw New Exception("The Discord client refused the connection. " & ready)
+                End If
+
+                Dim authorize As New Newtonsoft.Json.Linq.JObject From {
+                    {"cmd", "AUTHORIZE"},
+                    {"args", New Newtonsoft.Json.Linq.JObject From {{"client_id", clientId}, {"scopes", New Newtonsoft.Json.Linq.JArray("identify")}}},
+                    {"nonce", "auth_" & DateTime.UtcNow.Ticks}
+                }
+                SendDiscordIpcPacket(pipe, 1, authorize.ToString())
+
+                Do
+                    Dim reply As String = ReadDiscordIpcPacket(pipe)
+                    If reply = "" Then
+                        Throw New Exception("The Discord client closed the connection.")
+                    End If
+                    Dim message = Newtonsoft.Json.Linq.JObject.Parse(reply)
+                    If message.Value(Of String)("cmd") <> "AUTHORIZE" Then Continue Do
+                    If message.Value(Of String)("evt") = "ERROR" Then
+                        ' Discord answers 5000 (OAuth2 error) when the user declines the request.
+                        If message("data").Value(Of Integer)("code") = 5000 Then
+                            Throw New OperationCanceledException(message("data").Value(Of String)("message"))
+                        End If
+                        Throw New Exception(message("data").Value(Of String)("message"))
+                    End If
+                    Return message("data").Value(Of String)("code")
+                Loop
+            End Using
+        Next
+
+        Throw New Exception("The Discord desktop app is not running.")
+    End Function
+
+    ''' <summary>
     ''' A frame is an 8-byte header, a 4-byte opcode then a 4-byte payload length, followed by UTF-8
     ''' JSON. BitConverter uses machine byte order, which is little-endian on Windows x86/x64.
     ''' </summary>
@@ -672,7 +720,7 @@ Partial Public Class Form1
     Dim rpcstate As String = ""
     Dim wasGameRunning As Boolean = False
     Dim gameWasLaunchedByLauncher As Boolean = False
-    Dim isUpdateAvailable As Boolean = False
+    Friend isUpdateAvailable As Boolean = False
     Private _documentTitle As String = String.Empty
     Dim hasShownUpdateNotification As Boolean = False
     Dim lastGoodUrl As String = ""

@@ -174,7 +174,7 @@ Partial Public Class Form1
         Replace("-", "").
         ToLowerInvariant()
 
-        Directory.CreateDirectory(IO.Path.GetDirectoryName(keyFile))
+        Directory.CreateDirectory(Path.GetDirectoryName(keyFile))
 
         File.WriteAllText(keyFile, key)
 

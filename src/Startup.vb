@@ -35,6 +35,7 @@ Public Class Startup
                 Form1.Opacity = 1.0 'Full opacity!
                 Form1.Show() 'Show on screen
                 Form1.Activate()
+                My.Application.HandOverTo(Form1)
                 Me.Hide()
                 ' A pending update starts only once the main window is visible.
                 If Form1.isUpdateAvailable Then

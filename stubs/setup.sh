@@ -1,0 +1,50 @@
+#!/bin/bash
+# Setup for the stand-in of the launcher's web servers and Steam (stubs/Server): maps every host name
+# the launcher calls to 127.0.0.1 in /etc/hosts, makes a local CA and one server certificate for all
+# the names (stubs/Server/certs/, not committed), has Mono and the system trust the CA, and builds
+# the stand-in. Run as root: bash stubs/setup.sh. Safe to run again.
+set -e
+here="$(cd "$(dirname "$0")" && pwd)"
+certs="$here/Server/certs"
+names="cloud.launcher-host.example launcher-host.example launcher.example cloud.launcher.example
+cloud.example cloud.gamehost.example gamehost.example cloud.apocalypse-revived.example
+apocalypse-revived.example cloud.launcher-files.example docs.launcher-files.example updates.example
+launcher-services.example rewards.example cloud.ixsanix.co.uk steamcommunity.com api.steampowered.com
+raw.githubusercontent.com"
+names="$(echo $names)"
+
+# Host names -> 127.0.0.1 (one marked line, replaced on each run; /etc/hosts is written in place
+# because it may be a mount point).
+marker="# launcher stand-in (stubs/setup.sh)"
+{ grep -vF "$marker" /etc/hosts || true; echo "127.0.0.1 $names $marker"; } > /tmp/hosts.standin
+cat /tmp/hosts.standin > /etc/hosts
+rm -f /tmp/hosts.standin
+
+# CA and server certificate, made again only when the list of names changed.
+mkdir -p "$certs"
+if [ ! -f "$certs/server.pfx" ] || [ "$(cat "$certs/names.txt" 2>/dev/null)" != "$names" ]; then
+    cd "$certs"
+    openssl req -x509 -newkey rsa:2048 -nodes -days 3650 -subj "/CN=Launcher stand-in CA" \
+        -keyout ca.key -out ca.crt 2>/dev/null
+    openssl req -newkey rsa:2048 -nodes -subj "/CN=launcher stand-in" \
+        -keyout server.key -out server.csr 2>/dev/null
+    {
+        echo "basicConstraints=CA:FALSE"
+        echo "extendedKeyUsage=serverAuth"
+        echo "subjectAltName=$(echo "$names" | sed 's/\([^ ]*\)/DNS:\1/g; s/ /,/g')"
+    } > server.ext
+    openssl x509 -req -in server.csr -CA ca.crt -CAkey ca.key -CAcreateserial -days 3650 \
+        -extfile server.ext -out server.crt 2>/dev/null
+    # Mono reads only the older PKCS#12 ciphers.
+    openssl pkcs12 -export -legacy -in server.crt -inkey server.key -passout pass:standin -out server.pfx
+    echo "$names" > names.txt
+    cd - > /dev/null
+fi
+
+# Trust the CA: the system store (its hook runs cert-sync for Mono's machine store) and the user's
+# Mono store.
+cp "$certs/ca.crt" /usr/local/share/ca-certificates/launcher-standin-ca.crt
+update-ca-certificates > /dev/null 2>&1
+cert-sync --quiet --user "$certs/ca.crt" > /dev/null
+
+dotnet build "$here/Server/Server.vbproj" -nologo -v q
