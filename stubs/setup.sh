@@ -24,7 +24,8 @@ rm -f /tmp/hosts.standin
 mkdir -p "$certs"
 if [ ! -f "$certs/server.pfx" ] || [ "$(cat "$certs/names.txt" 2>/dev/null)" != "$names" ]; then
     cd "$certs"
-    openssl req -x509 -newkey rsa:2048 -nodes -days 3650 -subj "/CN=Launcher stand-in CA" \
+    # A new name for each CA, so Mono's stores (files named by subject) never keep an older one.
+    openssl req -x509 -newkey rsa:2048 -nodes -days 3650 -subj "/CN=Launcher stand-in CA $(date +%s)" \
         -keyout ca.key -out ca.crt 2>/dev/null
     openssl req -newkey rsa:2048 -nodes -subj "/CN=launcher stand-in" \
         -keyout server.key -out server.csr 2>/dev/null
@@ -41,10 +42,10 @@ if [ ! -f "$certs/server.pfx" ] || [ "$(cat "$certs/names.txt" 2>/dev/null)" != 
     cd - > /dev/null
 fi
 
-# Trust the CA: the system store (its hook runs cert-sync for Mono's machine store) and the user's
-# Mono store.
+# Trust the CA: the system store (curl), Mono's machine store and the user's Mono store.
 cp "$certs/ca.crt" /usr/local/share/ca-certificates/launcher-standin-ca.crt
-update-ca-certificates > /dev/null 2>&1
-cert-sync --quiet --user "$certs/ca.crt" > /dev/null
+update-ca-certificates --fresh > /dev/null 2>&1
+cert-sync --quiet /etc/ssl/certs/ca-certificates.crt
+cert-sync --quiet --user "$certs/ca.crt"
 
 dotnet build "$here/Server/Server.vbproj" -nologo -v q

@@ -5,8 +5,8 @@
 '   <Path.GetTempPath()>/CoreFxPipe_discord-ipc-0                          (NamedPipeClientStream(".", "discord-ipc-0"))
 ' A frame is an Int32 opcode, an Int32 payload length (little-endian) and UTF-8 JSON.
 ' Handshake -> READY; SET_ACTIVITY -> records the presence and answers; AUTHORIZE -> a fresh code, or an
-' error when data.json says "discord": {"declineAuthorize": true}; ping -> pong; close -> closes.
-' The presences set and the codes issued are written to discord-state.json beside data.json.
+' error when the web stand-in's data file says "discord": {"declineAuthorize": true}; ping -> pong;
+' close -> closes. The presences set and the codes issued are written to discord-state.json beside the data file.
 Imports System.IO
 Imports System.Net.Sockets
 Imports System.Runtime.Serialization.Json
@@ -150,23 +150,10 @@ Public Module DiscordStandIn
 
     Private Function UserDeclines() As Boolean
 
-        Dim dataFile As String = Path.Combine(DataFolder(), "data.json")
-        If Not File.Exists(dataFile) Then Return False
-        Dim discord As XElement = ParseJson(File.ReadAllText(dataFile)).Element("discord")
+        If Not File.Exists(Program.DataFile) Then Return False
+        Dim discord As XElement = ParseJson(File.ReadAllText(Program.DataFile)).Element("discord")
         Return discord IsNot Nothing AndAlso discord.Element("declineAuthorize") IsNot Nothing AndAlso
             discord.Element("declineAuthorize").Value = "true"
-
-    End Function
-
-    ''' <summary>The folder of data.json: the one holding Server.vbproj above the running program.</summary>
-    Private Function DataFolder() As String
-
-        Dim folder As New DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory)
-        While folder IsNot Nothing
-            If File.Exists(Path.Combine(folder.FullName, "Server.vbproj")) Then Return folder.FullName
-            folder = folder.Parent
-        End While
-        Return Directory.GetCurrentDirectory()
 
     End Function
 
@@ -177,7 +164,7 @@ Public Module DiscordStandIn
         For Each issued As String() In Codes
             codeList.Add("{""code"":" & Quote(issued(0)) & ",""client_id"":" & Quote(issued(1)) & ",""taken"":" & issued(2) & "}")
         Next
-        File.WriteAllText(Path.Combine(DataFolder(), "discord-state.json"),
+        File.WriteAllText(Path.Combine(Path.GetDirectoryName(Program.DataFile), "discord-state.json"),
             "{""presences"":[" & Environment.NewLine & String.Join("," & Environment.NewLine, Presences) & "]," & Environment.NewLine &
             """codes"":[" & Environment.NewLine & String.Join("," & Environment.NewLine, codeList) & "]}" & Environment.NewLine)
 
@@ -185,10 +172,13 @@ Public Module DiscordStandIn
 
     Private Sub Send(stream As Stream, socketPath As String, opcode As Integer, json As String)
 
+        ' One write a frame: the DiscordRichPresence package expects a whole frame from one read.
         Dim payload As Byte() = Encoding.UTF8.GetBytes(json)
-        stream.Write(BitConverter.GetBytes(opcode), 0, 4)
-        stream.Write(BitConverter.GetBytes(payload.Length), 0, 4)
-        stream.Write(payload, 0, payload.Length)
+        Dim frame As Byte() = New Byte(7 + payload.Length) {}
+        BitConverter.GetBytes(opcode).CopyTo(frame, 0)
+        BitConverter.GetBytes(payload.Length).CopyTo(frame, 4)
+        payload.CopyTo(frame, 8)
+        stream.Write(frame, 0, frame.Length)
         stream.Flush()
         Console.WriteLine("discord: " & socketPath & " -> " & opcode & " " & json)
 

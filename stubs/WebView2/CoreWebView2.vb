@@ -83,6 +83,8 @@ Namespace Microsoft.Web.WebView2.Core
 
         Private Async Sub Load(target As Uri, navigation As Integer)
             Dim isSuccess As Boolean = False
+            Await Task.Yield() ' Like WebView2, no event is raised before Navigate returns.
+            If Not IsCurrent(navigation) Then Return
             Try
                 For redirects = 0 To 20
                     Dim starting As New CoreWebView2NavigationStartingEventArgs With {.Uri = target.AbsoluteUri}
