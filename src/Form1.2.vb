@@ -193,7 +193,7 @@ Partial Public Class Form1
         RtbTerms.BringToFront()
 
         With ChkAgreeTerms
-            .Text = "I have read and agree to the Terms & Conditions"
+            .Text = "I have read and agree to the Terms && Conditions"
             .ForeColor = Color.WhiteSmoke
             .Font = New Font("Segoe UI", 9.5F)
             .AutoSize = True

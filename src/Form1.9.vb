@@ -162,9 +162,9 @@ Partial Public Class Form1
                     Dim thirstPercent As Double = data.Resources.Hydration / 100.0
 
                     ' Update the ProgressBar controls
-                    Achievement_Tracker.Health.Value = CInt($"{healthPercent:F0}")
-                    Achievement_Tracker.Hunger.Value = CInt($"{hungerPercent:F0}")
-                    Achievement_Tracker.Hydration.Value = CInt($"{thirstPercent:F0}")
+                    Achievement_Tracker.Health.Value = CInt(healthPercent * 100)
+                    Achievement_Tracker.Hunger.Value = CInt(hungerPercent * 100)
+                    Achievement_Tracker.Hydration.Value = CInt(thirstPercent * 100)
                 End If
             Else
                 Dim errorMsg As String = If(data IsNot Nothing, data.ErrorMessage, "Unknown error")

@@ -22,7 +22,7 @@ Partial Public Class Form1
     ''' ReadOnly fields can be set only in an initializer or a constructor. The instance cannot be
     ''' replaced later, so a different client means changing construction.
     ''' </summary>
-    Private ReadOnly httpClient As HttpClient
+    Private ReadOnly httpClient As New HttpClient()
 
     Private rpc As DiscordRpcClient
 

@@ -13,7 +13,9 @@ Public Class Startup
                 ' The main window loads invisible and off the taskbar behind the splash, then the
                 ' splash is raised above it.
                 Form1.Opacity = 0.0
-                Form1.ShowInTaskbar = False
+                ' Mono rebuilds a shown window when ShowInTaskbar is turned back on at step 100, and the
+                ' rebuilt controls lose their z-order (the terms end up under the server page).
+                If Type.GetType("Mono.Runtime") Is Nothing Then Form1.ShowInTaskbar = False
                 Form1.Show()
                 Me.BringToFront()
                 Me.Activate()

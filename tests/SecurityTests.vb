@@ -58,7 +58,7 @@ Public Class SecurityPasswordTests
                 Assert.True(WaitFor(Function() TakeBoxes().Any(Function(b) b.StartsWith("Access Denied"))))
                 Assert.False(Run(Function() Member(main, "PasswordRequirementPanel").Visible))
             Else
-                Assert.True(Run(Function() Member(main, "PasswordRequirementPanel").Visible))
+                Assert.True(Run(Function() Member(main, "PasswordRequirementPanel").Visible), Run(Function() "window visible " & main.Visible & ", H1Z1: " & String.Join(" ", Process.GetProcessesByName("H1Z1").Select(Function(p) p.Id))))
             End If
         Next
     End Sub

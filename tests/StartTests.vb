@@ -1,9 +1,12 @@
 Public Class StartTests
     <Fact>
     Public Sub SplashShowsMainWindowHiddenThenHandsOver()
-        Run(Sub() Settings().termsaccepted = True)
-        Run(Sub() Forms(Of Startup)().Show())
-        Assert.True(WaitFor(Function() Forms(Of Form1)().Visible AndAlso Not Forms(Of Form1)().ShowInTaskbar, 5))
+        Run(Sub()
+                Settings().termsaccepted = True
+                Fresh(Of Form1)()
+                Forms(Of Startup)().Show()
+            End Sub)
+        Assert.True(WaitFor(Function() Forms(Of Form1)().Visible, 5))
         Assert.Equal(0.0, Run(Function() Forms(Of Form1)().Opacity))
         Assert.True(WaitFor(Function() Not Forms(Of Startup)().Visible, 20))
         Assert.True(Run(Function() Forms(Of Form1)().Visible AndAlso Forms(Of Form1)().ShowInTaskbar AndAlso Forms(Of Form1)().Opacity = 1.0))
@@ -15,10 +18,7 @@ End Class
 Public Class TermsTests
     ''' <summary>The main window as a first run loads it, before the terms are accepted.</summary>
     Private Function FirstRunWindow() As Form1
-        Run(Sub()
-                Settings().termsaccepted = False
-                Fresh(Of Form1)()
-            End Sub)
+        Run(Sub() Settings().termsaccepted = False)
         Return MainWindow()
     End Function
 
@@ -37,7 +37,8 @@ Public Class TermsTests
             End Sub)
     End Sub
 
-    <Fact>
+    ''' <summary>Ends the test process's message loop, so run.sh runs it on its own.</summary>
+    <Fact, Trait("Ends", "Application")>
     Public Sub DeclineExits()
         Dim main = FirstRunWindow()
         Run(Sub() DirectCast(Member(main, "BtnDeclineTerms"), Button).PerformClick())

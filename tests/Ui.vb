@@ -21,6 +21,7 @@ Public Module Ui
                                   Dim answerTimer As New Windows.Forms.Timer With {.Interval = 100}
                                   AddHandler answerTimer.Tick, AddressOf AnswerModalForms
                                   answerTimer.Start()
+                                  AddHandler Application.ThreadException, Sub(sender, e) Console.WriteLine("UI thread: " & e.Exception.ToString())
                                   ready.Set()
                                   Application.Run()
                               End Sub)
@@ -47,12 +48,22 @@ Public Module Ui
 
     Public Function Run(Of T)(work As Func(Of T)) As T
         EnsureStarted()
-        Return DirectCast(host.Invoke(work), T)
+        Dim pending = host.BeginInvoke(work)
+        ' A loop ended by Application.Exit never runs what was posted to it: post again to a new one.
+        While Not pending.AsyncWaitHandle.WaitOne(200)
+            If Not uiThread.IsAlive Then
+                EnsureStarted()
+                pending = host.BeginInvoke(work)
+            End If
+        End While
+        Return DirectCast(host.EndInvoke(pending), T)
     End Function
 
     Public Sub Run(work As Action)
-        EnsureStarted()
-        host.Invoke(work)
+        Run(Function()
+                work()
+                Return True
+            End Function)
     End Sub
 
     ''' <summary>Waits, with the UI thread running, until the condition holds on it.</summary>
@@ -86,9 +97,12 @@ Public Module Ui
         Return GetType(Form1).Assembly.GetType("Apocalypse_Revived_Launcher.My.MySettings").GetProperty("Default").GetValue(Nothing)
     End Function
 
-    ''' <summary>The main window as the program shows it, once AppisReady has set it up.</summary>
+    ''' <summary>A new main window as the program shows it, once AppisReady has set it up.</summary>
     Public Function MainWindow() As Form1
-        Run(Sub() If Not Forms(Of Form1)().Visible Then Forms(Of Form1)().Show())
+        Run(Sub()
+                Fresh(Of Form1)()
+                Forms(Of Form1)().Show()
+            End Sub)
         Assert.True(WaitFor(Function() Member(Forms(Of Form1)(), "ServerInfo").CoreWebView2 IsNot Nothing AndAlso Member(Forms(Of Form1)(), "RtbTerms").Text <> ""))
         Return Run(Function() Forms(Of Form1)())
     End Function

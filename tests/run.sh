@@ -20,16 +20,22 @@ if [ -f stubs/Server/bin/Debug/net48/Server.exe ]; then
   server=$!
   sleep 2
 fi
+rm -f /tmp/launcher-tests*.xml
+# The launcher saves My.Settings; under the runner they are kept per user: each run starts from the defaults.
+rm -rf "$HOME/.local/share/.NET Foundation"/xunit.console.exe_*
 runner=$(find ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48 -name xunit.console.exe | head -1)
-mono "$runner" tests/bin/Debug/net48/LauncherTests.dll -noshadow -noappdomain -parallel none -verbose -xml /tmp/launcher-tests.xml
+# Declining the terms ends the process's message loop (and Mono's async continuations with it), so
+# that test runs in a process of its own.
+mono "$runner" tests/bin/Debug/net48/LauncherTests.dll -noshadow -noappdomain -parallel none -verbose -notrait Ends=Application -xml /tmp/launcher-tests.xml
 code=$?
+mono "$runner" tests/bin/Debug/net48/LauncherTests.dll -noshadow -noappdomain -parallel none -verbose -trait Ends=Application -xml /tmp/launcher-tests-exit.xml || code=1
 [ -n "$server" ] && kill "$server" 2>/dev/null
 [ -n "${xvfb:-}" ] && kill "$xvfb" 2>/dev/null
 python3 - <<'PY'
 import xml.etree.ElementTree as ET
 try:
-    a = ET.parse('/tmp/launcher-tests.xml').getroot().find('assembly')
-    print(f"{int(a.get('passed'))} passed, {int(a.get('failed')) + int(a.get('errors', 0))} failed")
+    runs = [ET.parse(f).getroot().find('assembly') for f in ('/tmp/launcher-tests.xml', '/tmp/launcher-tests-exit.xml')]
+    print(f"{sum(int(a.get('passed')) for a in runs)} passed, {sum(int(a.get('failed')) + int(a.get('errors', 0)) for a in runs)} failed")
 except Exception:
     print("0 passed, 1 failed")
 PY
