@@ -24,19 +24,27 @@ rm -f /tmp/launcher-tests*.xml
 # The launcher saves My.Settings; under the runner they are kept per user: each run starts from the defaults.
 rm -rf "$HOME/.local/share/.NET Foundation"/xunit.console.exe_*
 runner=$(find ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48 -name xunit.console.exe | head -1)
+# Mono can hang at exit while the launcher's looping music plays: the results file marks the end.
+run_tests() {
+  mono "$runner" tests/bin/Debug/net48/LauncherTests.dll -noshadow -noappdomain -parallel none -verbose "$1" Ends=Application -xml "$2" &
+  local pid=$!
+  while kill -0 $pid 2>/dev/null && [ ! -s "$2" ]; do sleep 1; done
+  sleep 5; kill $pid 2>/dev/null; wait $pid 2>/dev/null
+}
 # Declining the terms ends the process's message loop (and Mono's async continuations with it), so
 # that test runs in a process of its own.
-mono "$runner" tests/bin/Debug/net48/LauncherTests.dll -noshadow -noappdomain -parallel none -verbose -notrait Ends=Application -xml /tmp/launcher-tests.xml
-code=$?
-mono "$runner" tests/bin/Debug/net48/LauncherTests.dll -noshadow -noappdomain -parallel none -verbose -trait Ends=Application -xml /tmp/launcher-tests-exit.xml || code=1
+run_tests -notrait /tmp/launcher-tests.xml
+run_tests -trait /tmp/launcher-tests-exit.xml
 [ -n "$server" ] && kill "$server" 2>/dev/null
 [ -n "${xvfb:-}" ] && kill "$xvfb" 2>/dev/null
 python3 - <<'PY'
-import xml.etree.ElementTree as ET
+import sys, xml.etree.ElementTree as ET
 try:
     runs = [ET.parse(f).getroot().find('assembly') for f in ('/tmp/launcher-tests.xml', '/tmp/launcher-tests-exit.xml')]
-    print(f"{sum(int(a.get('passed')) for a in runs)} passed, {sum(int(a.get('failed')) + int(a.get('errors', 0)) for a in runs)} failed")
+    failed = sum(int(a.get('failed')) + int(a.get('errors', 0)) for a in runs)
+    print(f"{sum(int(a.get('passed')) for a in runs)} passed, {failed} failed")
 except Exception:
+    failed = 1
     print("0 passed, 1 failed")
+sys.exit(1 if failed else 0)
 PY
-exit $code
