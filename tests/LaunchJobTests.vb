@@ -117,9 +117,24 @@ Public Class LaunchTests
         Assert.Equal("Your game is open, please close the game before exiting this application.", Run(Function() Member(main, "NotifyIcon1").BalloonTipText))
 
         seen = Presences().Count
-        Games().Single().Kill()
+        Run(Sub() Click(Member(Forms(Of Game)(), "LogInButton1"))) ' the Game window's "Terminate H1Z1.exe"
         Assert.True(WaitFor(Function() main.Visible AndAlso Member(main, "PlayButton").Text = "Play" AndAlso Member(main, "PlayButton").Enabled AndAlso Not Forms(Of Game)().Visible, 10))
         Assert.True(WaitFor(Function() Presences().Skip(seen).Any(Function(p) CStr(p.SelectToken("activity.state")) = "Browsing Launcher"), 5))
+    End Sub
+
+    <Fact>
+    Public Sub PlayInstallsTheGameIntoAnEmptyFolderThenRunsIt()
+        Directory.Delete(GameFolder, True)
+        Directory.CreateDirectory(GameFolder)
+        Dim main = ReadyWindow()
+        Run(Sub() Click(Member(main, "PlayButton")))
+        Dim exe = Path.Combine(GameFolder, "H1Z1.exe"), argsFile = Path.Combine(GameFolder, "launch-args.txt")
+        Assert.True(WaitFor(Function() File.Exists(exe), 60))
+        ' Mono's zip extraction drops the exec bit (README): the one step outside the program.
+        Process.Start("chmod", "+x " & exe).WaitForExit()
+        Assert.True(WaitFor(Function() File.Exists(argsFile) AndAlso File.ReadAllLines(argsFile).Length = 2, 60))
+        Assert.Equal("sessionid={sessionId:" & Key & ",gameVersion:2}", File.ReadAllLines(argsFile)(0))
+        Assert.Single(Games())
     End Sub
 
     <Fact>
