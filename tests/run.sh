@@ -3,16 +3,11 @@
 # under Mono with a display. Ends with "N passed, F failed"; exits non-zero on a failure.
 set -u
 cd "$(dirname "$0")/.."
+[ -n "${DISPLAY:-}" ] || exec xvfb-run -a -s "-screen 0 1600x1000x24" bash "$0" "$@"
 export MONO_IOMAP=all TMPDIR=/tmp LAUNCHER_DATA=/tmp/launcher-data.json
 [ -f stubs/setup.sh ] && { bash stubs/setup.sh >/tmp/launcher-setup.log 2>&1 || { cat /tmp/launcher-setup.log; exit 1; }; }
 dotnet build stubs/H1Z1/H1Z1.vbproj -nologo -v q >/tmp/launcher-build.log 2>&1 || { grep -E "error" /tmp/launcher-build.log | sort -u; exit 1; }
 dotnet build tests/LauncherTests.vbproj -nologo -v q >/tmp/launcher-build.log 2>&1 || { grep -E "error" /tmp/launcher-build.log | sort -u; exit 1; }
-if [ -z "${DISPLAY:-}" ]; then
-  Xvfb :77 -screen 0 1600x1000x24 >/dev/null 2>&1 &
-  xvfb=$!
-  export DISPLAY=:77
-  sleep 1
-fi
 server=""
 if [ -f stubs/Server/bin/Debug/net48/Server.exe ]; then
   cp stubs/Server/data.json "$LAUNCHER_DATA"
@@ -36,7 +31,6 @@ run_tests() {
 run_tests -notrait /tmp/launcher-tests.xml
 run_tests -trait /tmp/launcher-tests-exit.xml
 [ -n "$server" ] && kill "$server" 2>/dev/null
-[ -n "${xvfb:-}" ] && kill "$xvfb" 2>/dev/null
 python3 - <<'PY'
 import sys, xml.etree.ElementTree as ET
 try:
