@@ -5,16 +5,13 @@ set -u
 cd "$(dirname "$0")/.."
 [ -n "${DISPLAY:-}" ] || exec xvfb-run -a -s "-screen 0 1600x1000x24" bash "$0" "$@"
 export MONO_IOMAP=all TMPDIR=/tmp LAUNCHER_DATA=/tmp/launcher-data.json
-[ -f stubs/setup.sh ] && { bash stubs/setup.sh >/tmp/launcher-setup.log 2>&1 || { cat /tmp/launcher-setup.log; exit 1; }; }
+bash stubs/setup.sh >/tmp/launcher-setup.log 2>&1 || { cat /tmp/launcher-setup.log; exit 1; }
 dotnet build stubs/H1Z1/H1Z1.vbproj -nologo -v q >/tmp/launcher-build.log 2>&1 || { grep -E "error" /tmp/launcher-build.log | sort -u; exit 1; }
 dotnet build tests/LauncherTests.vbproj -nologo -v q >/tmp/launcher-build.log 2>&1 || { grep -E "error" /tmp/launcher-build.log | sort -u; exit 1; }
-server=""
-if [ -f stubs/Server/bin/Debug/net48/Server.exe ]; then
-  cp stubs/Server/data.json "$LAUNCHER_DATA"
-  mono stubs/Server/bin/Debug/net48/Server.exe "$LAUNCHER_DATA" >/tmp/launcher-server.log 2>&1 &
-  server=$!
-  sleep 2
-fi
+cp stubs/Server/data.json "$LAUNCHER_DATA"
+mono stubs/Server/bin/Debug/net48/Server.exe "$LAUNCHER_DATA" >/tmp/launcher-server.log 2>&1 &
+server=$!
+sleep 2
 rm -f /tmp/launcher-tests*.xml
 # The launcher saves My.Settings; under the runner they are kept per user: each run starts from the defaults.
 rm -rf "$HOME/.local/share/.NET Foundation"/xunit.console.exe_*
@@ -30,7 +27,7 @@ run_tests() {
 # that test runs in a process of its own.
 run_tests -notrait /tmp/launcher-tests.xml
 run_tests -trait /tmp/launcher-tests-exit.xml
-[ -n "$server" ] && kill "$server" 2>/dev/null
+kill "$server" 2>/dev/null
 python3 - <<'PY'
 import sys, xml.etree.ElementTree as ET
 try:
