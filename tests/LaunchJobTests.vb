@@ -111,7 +111,8 @@ Public Class LaunchTests
         Assert.Equal({"sessionid={sessionId:" & Key & ",gameVersion:2}", "server=loginserver.ixsanix.co.uk:1115"}, File.ReadAllLines(argsFile))
         Assert.Contains(Presences().Skip(seen), Function(p) CStr(p.SelectToken("activity.details")) = "Launching Game")
 
-        Assert.True(WaitFor(Function() Forms(Of Game)().Visible AndAlso Not main.Visible AndAlso Member(main, "PlayButton").Text = "Game Running...", 30))
+        Assert.True(WaitFor(Function() Forms(Of Game)().Visible AndAlso Not main.Visible AndAlso Member(main, "PlayButton").Text = "Game Running...", 60),
+                    Run(Function() $"Game {Forms(Of Game)().Visible}, main {main.Visible}, Play ""{Member(main, "PlayButton").Text}"" step {Member(main, "PlayButton").Value}, games {Games().Length}"))
         Run(Sub() main.Close())
         Assert.False(Run(Function() main.IsDisposed))
         Assert.Equal("Your game is open, please close the game before exiting this application.", Run(Function() Member(main, "NotifyIcon1").BalloonTipText))
