@@ -25,8 +25,15 @@ run_tests() {
 }
 # Declining the terms ends the process's message loop (and Mono's async continuations with it), so
 # that test runs in a process of its own.
-run_tests -notrait /tmp/launcher-tests.xml
-run_tests -trait /tmp/launcher-tests-exit.xml
+# Now and then Mono's first X connection in a run fails ("Could not open display") and the runner
+# dies without results: such a run is started once more.
+for trait in "-notrait /tmp/launcher-tests.xml" "-trait /tmp/launcher-tests-exit.xml"; do
+  run_tests $trait
+  if [ ! -s "${trait#* }" ] || grep -q "Could not open display" "${trait#* }"; then
+    cp stubs/Server/data.json "$LAUNCHER_DATA"; rm -f "${trait#* }"
+    run_tests $trait
+  fi
+done
 kill "$server" 2>/dev/null
 python3 - <<'PY'
 import sys, xml.etree.ElementTree as ET
