@@ -6,7 +6,7 @@ Public Class SetupAccountKey
     Inherits Form
 
     Private ReadOnly LogInThemeContainer1 As New LogInThemeContainer With {.Text = "Account Key", .Dock = DockStyle.Fill, .AllowClose = False, .AllowMaximize = False, .AllowMinimize = False}
-    Private ReadOnly PromptLabel As New LogInLabel With {.Text = "Enter the account key you were given on Discord with /authkey.", .Location = New Point(20, 50), .Size = New Size(400, 36), .ForeColor = Color.White, .FontColour = Color.White}
+    Private ReadOnly PromptLabel As New LogInLabel With {.Text = "Enter the account key you were given on Discord with /authkey.", .Location = New Point(20, 50), .Size = New Size(400, 36), .BackColor = Color.Transparent, .ForeColor = Color.White, .FontColour = Color.White}
     Friend ReadOnly KeyTextBox As New LogInUserTextBox With {.Location = New Point(20, 92), .Size = New Size(400, 29)}
     Friend WithEvents SaveKeyButton As New LogInButton With {.Text = "Save", .Location = New Point(236, 136), .Size = New Size(90, 32)}
     Friend WithEvents CancelKeyButton As New LogInButton With {.Text = "Cancel", .Location = New Point(330, 136), .Size = New Size(90, 32)}

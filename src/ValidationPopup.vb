@@ -6,7 +6,7 @@ Public Class ValidationPopup
     Inherits Form
 
     Private ReadOnly LogInThemeContainer1 As New LogInThemeContainer With {.Text = "Ownership Validation", .Dock = DockStyle.Fill, .AllowClose = False, .AllowMaximize = False, .AllowMinimize = False}
-    Private ReadOnly InfoLabel As New LogInLabel With {.Text = "Before the game is installed we check that you own H1Z1 on Steam." & Environment.NewLine & Environment.NewLine & "Press OK to sign in with Steam. Your password is never seen by the launcher; only your Steam ID and game library are checked.", .Location = New Point(20, 50), .Size = New Size(440, 110), .ForeColor = Color.White, .FontColour = Color.White}
+    Private ReadOnly InfoLabel As New LogInLabel With {.Text = "Before the game is installed we check that you own H1Z1 on Steam." & Environment.NewLine & Environment.NewLine & "Press OK to sign in with Steam. Your password is never seen by the launcher; only your Steam ID and game library are checked.", .Location = New Point(20, 50), .Size = New Size(440, 110), .BackColor = Color.Transparent, .ForeColor = Color.White, .FontColour = Color.White}
     Friend WithEvents OkButton As New LogInButton With {.Text = "OK", .Location = New Point(276, 170), .Size = New Size(90, 32)}
     Friend WithEvents CancelValidationButton As New LogInButton With {.Text = "Cancel", .Location = New Point(370, 170), .Size = New Size(90, 32)}
 

@@ -2,7 +2,9 @@
 # Setup for the stand-in of the launcher's web servers and Steam (stubs/Server): maps every host name
 # the launcher calls to 127.0.0.1 in /etc/hosts, makes a local CA and one server certificate for all
 # the names (stubs/Server/certs/, not committed), has Mono and the system trust the CA, and builds
-# the stand-in. Run as root: bash stubs/setup.sh. Safe to run again.
+# the stand-in. It also has fontconfig draw the forms' "Microsoft Sans Serif" with the metric-alike
+# Liberation Sans (fonts-liberation), so the forms keep their designed sizes under Mono.
+# Run as root: bash stubs/setup.sh. Safe to run again.
 set -e
 here="$(cd "$(dirname "$0")" && pwd)"
 certs="$here/Server/certs"
@@ -47,5 +49,17 @@ cp "$certs/ca.crt" /usr/local/share/ca-certificates/launcher-standin-ca.crt
 update-ca-certificates --fresh > /dev/null 2>&1
 cert-sync --quiet /etc/ssl/certs/ca-certificates.crt
 cert-sync --quiet --user "$certs/ca.crt"
+
+# "Microsoft Sans Serif" -> Liberation Sans (else DejaVu Sans, wider, and AutoScaleMode.Font grows the forms).
+cat > /etc/fonts/conf.d/29-launcher-ms-sans-serif.conf <<'EOF'
+<?xml version="1.0"?>
+<!DOCTYPE fontconfig SYSTEM "fonts.dtd">
+<fontconfig>
+  <alias binding="same">
+    <family>Microsoft Sans Serif</family>
+    <accept><family>Liberation Sans</family></accept>
+  </alias>
+</fontconfig>
+EOF
 
 dotnet build "$here/Server/Server.vbproj" -nologo -v q

@@ -78,6 +78,8 @@ Namespace Microsoft.Web.WebView2.WinForms
 
         Friend Sub ShowPage(text As String)
             _page.Text = text
+            ' Under Mono the docked page can keep a one-line height after the form is scaled: fill again.
+            PerformLayout()
         End Sub
 
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
