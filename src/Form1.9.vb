@@ -54,7 +54,6 @@ Partial Public Class Form1
             If Not String.Equals(localPatchVersion, remotePatchVersion, StringComparison.OrdinalIgnoreCase) Then
                 PlayButton.Text = "Patching game files (0%)..."
             Else
-                Me.ContinueInstallation()
                 Return
             End If
 
@@ -117,8 +116,6 @@ Partial Public Class Form1
 
                 ' Start GameSpy
                 GameSpy.Start()
-
-                Me.ContinueInstallation()
             End If
 
         Catch ex As Exception

@@ -287,7 +287,19 @@ Public Class AssetPatchTests
             Assert.Equal(File.ReadAllBytes(Path.Combine(ServedAssets, name)), File.ReadAllBytes(Path.Combine(assets, name)))
         Next
         Assert.Equal(Data().Value(Of String)("patchVersion"), File.ReadAllText(Path.Combine(game, "PatchVersion.txt")))
-        Assert.Equal(1, OwnershipPrompts)
+    End Sub
+
+    <Fact>
+    Public Sub PlayWithAnInstalledGameAsksForOwnershipOnce()
+        Dim main = MainWindow(), game = NewFolder()
+        File.WriteAllText(Path.Combine(game, "H1Z1.exe"), "")
+        File.WriteAllText(Path.Combine(game, "PatchVersion.txt"), Data().Value(Of String)("patchVersion"))
+        Run(Sub()
+                Settings().gamefolder = game
+                Invoke(main, "PerformActionPlayButton")
+            End Sub)
+        Assert.True(WaitFor(Function() OwnershipPrompts = 1, 10))
+        Assert.False(WaitFor(Function() OwnershipPrompts > 1, 5))
     End Sub
 
     <Fact>
