@@ -164,9 +164,12 @@ Public Module DiscordStandIn
         For Each issued As String() In Codes
             codeList.Add("{""code"":" & Quote(issued(0)) & ",""client_id"":" & Quote(issued(1)) & ",""taken"":" & issued(2) & "}")
         Next
-        File.WriteAllText(Path.Combine(Path.GetDirectoryName(Program.DataFile), "discord-state.json"),
+        ' Written beside and renamed over the old one, so a reader never sees a half-written file.
+        Dim target As String = Path.Combine(Path.GetDirectoryName(Program.DataFile), "discord-state.json")
+        File.WriteAllText(target & ".new",
             "{""presences"":[" & Environment.NewLine & String.Join("," & Environment.NewLine, Presences) & "]," & Environment.NewLine &
             """codes"":[" & Environment.NewLine & String.Join("," & Environment.NewLine, codeList) & "]}" & Environment.NewLine)
+        If File.Exists(target) Then File.Replace(target & ".new", target, Nothing) Else File.Move(target & ".new", target)
 
     End Sub
 
