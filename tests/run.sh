@@ -17,16 +17,18 @@ rm -f /tmp/launcher-tests*.xml
 rm -rf "$HOME/.local/share/.NET Foundation"/xunit.console.exe_*
 runner=$(find ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48 -name xunit.console.exe | head -1)
 # Mono can hang at exit while the launcher's looping music plays: the results file marks the end.
+# A run that gives no results within 20 minutes (a full run takes about 5) is stopped.
 run_tests() {
   mono "$runner" tests/bin/Debug/net48/LauncherTests.dll -noshadow -noappdomain -parallel none -verbose "$1" Ends=Application -xml "$2" &
-  local pid=$!
-  while kill -0 $pid 2>/dev/null && [ ! -s "$2" ]; do sleep 1; done
+  local pid=$! end=$((SECONDS + 1200))
+  while kill -0 $pid 2>/dev/null && [ ! -s "$2" ] && [ $SECONDS -lt $end ]; do sleep 1; done
   sleep 5; kill $pid 2>/dev/null; wait $pid 2>/dev/null
 }
 # Declining the terms ends the process's message loop (and Mono's async continuations with it), so
 # that test runs in a process of its own.
 # Now and then Mono's first X connection in a run fails ("Could not open display") and the runner
-# dies without results: such a run is started once more.
+# dies without results, or (seen once) no HTTPS request of the run reaches the web stand-in and a
+# sign-in dialog waits for ever: such a run is started once more.
 for trait in "-notrait /tmp/launcher-tests.xml" "-trait /tmp/launcher-tests-exit.xml"; do
   run_tests $trait
   if [ ! -s "${trait#* }" ] || grep -q "Could not open display" "${trait#* }"; then
