@@ -22,6 +22,8 @@ Public MustInherit Class LaunchJob
             File.Copy(source, target)
         Next
         Process.Start("chmod", "+x " & Path.Combine(GameFolder, "H1Z1.exe")).WaitForExit()
+        ' Left there when the built folder was used as the game folder by hand: each test waits for its own.
+        File.Delete(Path.Combine(GameFolder, "launch-args.txt"))
         TakeBoxes()
     End Sub
 

@@ -51,6 +51,13 @@ Public MustInherit Class StandInJobTest
         Assert.True(Run(Function() DirectCast(Invoke(target, method, args), Task)).Wait(30000))
     End Sub
 
+    ''' <summary>Closes the achievement banners that are open (on the UI thread).</summary>
+    Protected Shared Sub CloseBanners()
+        For Each banner In Application.OpenForms.OfType(Of Achievement)().ToList()
+            banner.Close()
+        Next
+    End Sub
+
     Public Sub Dispose() Implements IDisposable.Dispose
         DialogHandler = Nothing
         File.WriteAllText(DataFile, savedData)
@@ -347,9 +354,7 @@ Public Class PlayerDataTests
                 Assert.Equal({"[Slot 1] Item ID: 1403 | x3 | Dur: 0", "[Slot 2] Item ID: 1373 | x1 | Dur: 1800 | Ammo: 6"}, items)
                 If Not tracker.IsDisposed Then tracker.Hide()
                 Forms(Of Inventory)().Hide()
-                For Each banner In Application.OpenForms.OfType(Of Achievement)().ToList()
-                    banner.Close()
-                Next
+                CloseBanners()
             End Sub)
     End Sub
 End Class
@@ -370,11 +375,7 @@ Public Class AchievementTests
         Assert.False(seenOf("Zombie Hunter"))
         RunTask(main, "RunAchievementCheckAsync")
         Assert.Equal(before + 1, banners().Count)
-        Run(Sub()
-                For Each banner In Application.OpenForms.OfType(Of Achievement)().ToList()
-                    banner.Close()
-                Next
-            End Sub)
+        Run(AddressOf CloseBanners)
     End Sub
 End Class
 
