@@ -55,6 +55,7 @@ Public Class Achievement_Tracker
         If Form1.isGameRunning = False Then
             Timer1.Stop()
             Me.Close()
+            Return
         End If
         If Me.Visible Then
             If lblCharName.Text <> "No Data" Then

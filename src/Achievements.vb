@@ -36,8 +36,8 @@ Public Class Achievements
     End Sub
 
     Private Async Function InitializeServerInfoWebView() As Task
+        Dim webView2UserDataFolder As String = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData), "Apocalypse Revived", "Launcher", "WebView2", "Rewards")
         Try
-            Dim webView2UserDataFolder As String = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData), "Apocalypse Revived", "Launcher", "WebView2", "Rewards")
             Try
                 IO.Directory.CreateDirectory(webView2UserDataFolder)
 
@@ -66,7 +66,7 @@ Public Class Achievements
                 errorDetailsForMessageBoxBuilder += Environment.NewLine + Environment.NewLine + "HRESULT: 0x" + (comException.ErrorCode And &HFFFFFFFFL).ToString("X8")
             End If
 
-            errorDetailsForMessageBoxBuilder += Environment.NewLine + Environment.NewLine + "Apocalypse Revived Rewards data folder:" + Environment.NewLine + IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData), "Apocalypse Revived", "Launcher", "WebView2", "Rewards")
+            errorDetailsForMessageBoxBuilder += Environment.NewLine + Environment.NewLine + "Apocalypse Revived Rewards data folder:" + Environment.NewLine + webView2UserDataFolder
 
             MessageBox.Show(errorDetailsForMessageBoxBuilder, "Apocalypse Revived Rewards Initialization Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Me.DialogResult = DialogResult.Cancel

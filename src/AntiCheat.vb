@@ -166,6 +166,9 @@ Public Class AntiCheat
         Dim modules As ProcessModuleCollection
 
         Try
+            ' Process caches its module list on first read; Refresh lets modules loaded since the
+            ' last scan show up.
+            gameProcess.Refresh()
             modules = gameProcess.Modules
         Catch
             Return

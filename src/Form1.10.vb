@@ -1,6 +1,9 @@
 Partial Public Class Form1
     Inherits Form
 
+    ''' <summary>The state of the Discord sign-in under way, sent back with its callback.</summary>
+    Private authState As String = ""
+
     Private Async Sub TriggerDiscordDesktopAppAuth()
         Dim applicationClientId As String = "YOUR_DISCORD_CLIENT_ID"
         Dim pageBaseUrl As String = "https://apocalypse-revived.example"
@@ -11,7 +14,7 @@ Partial Public Class Form1
         Using rng = System.Security.Cryptography.RandomNumberGenerator.Create()
             rng.GetBytes(stateBytes)
         End Using
-        Dim authState As String = BitConverter.ToString(stateBytes).Replace("-", "").ToLowerInvariant()
+        authState = BitConverter.ToString(stateBytes).Replace("-", "").ToLowerInvariant()
 
         Dim loginPageTarget As String = loginPageUrl &
             "?version=" & Uri.EscapeDataString(Application.ProductVersion) &
@@ -23,13 +26,14 @@ Partial Public Class Form1
             Dim loginPageLoadCompleted = New TaskCompletionSource(Of Boolean)()
             Dim loginCompletedHandler As EventHandler(Of Microsoft.Web.WebView2.Core.CoreWebView2NavigationCompletedEventArgs) = Nothing
             loginCompletedHandler = Sub(ignoredSender As Object, ignoredArgs As Microsoft.Web.WebView2.Core.CoreWebView2NavigationCompletedEventArgs)
-                                        loginPageLoadCompleted.TrySetResult(True)
+                                        loginPageLoadCompleted.TrySetResult(ignoredArgs.IsSuccess)
                                     End Sub
 
             AddHandler ServerInfo.CoreWebView2.NavigationCompleted, loginCompletedHandler
             ServerInfo.CoreWebView2.Navigate(loginPageTarget)
 
             Dim loginPageLoaded As Boolean = Await loginPageLoadCompleted.Task
+            RemoveHandler ServerInfo.CoreWebView2.NavigationCompleted, loginCompletedHandler
             If Not loginPageLoaded Then
                 Throw New Exception("The Discord login waiting page could not be loaded.")
             End If
@@ -89,7 +93,7 @@ Partial Public Class Form1
                     }
                     if (msg.cmd === 'AUTHORIZE') {
                         if (msg.evt !== 'ERROR' && msg.data && msg.data.code) {
-                            window.location.href = callbackUrl + '?code=' + encodeURIComponent(msg.data.code);
+                            window.location.href = callbackUrl + '?code=' + encodeURIComponent(msg.data.code) + '&state=" & Uri.EscapeDataString(authState) & "';
                         }
                         ws.close();
                     }
@@ -114,9 +118,8 @@ Partial Public Class Form1
     End Sub
 
     Private Async Function InitializeServerInfoWebView() As Task
+        Dim serverInfoUserDataFolder As String = IO.Path.Combine(System.Environment.GetFolderPath(System.Environment.SpecialFolder.LocalApplicationData), "Apocalypse Revived", "Launcher", "WebView2", "ServerInfo")
         Try
-            Dim serverInfoUserDataFolder As String = IO.Path.Combine(System.Environment.GetFolderPath(System.Environment.SpecialFolder.LocalApplicationData), "Apocalypse Revived", "Launcher", "WebView2", "ServerInfo")
-
             Try
                 IO.Directory.CreateDirectory(serverInfoUserDataFolder)
                 Dim dirInfo As New IO.DirectoryInfo(serverInfoUserDataFolder)
@@ -140,8 +143,7 @@ Partial Public Class Form1
                 startupErrorMessage = startupErrorMessage & Environment.NewLine & Environment.NewLine & "HRESULT: 0x" & (comException.ErrorCode And &HFFFFFFFFL).ToString("X8")
             End If
             startupErrorMessage = startupErrorMessage & Environment.NewLine & Environment.NewLine &
-                "Apocalypse Revived Server Info data folder:" & Environment.NewLine &
-                IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData), "Apocalypse Revived", "Launcher", "WebView2", "ServerInfo")
+                "Apocalypse Revived Server Info data folder:" & Environment.NewLine & serverInfoUserDataFolder
             MessageBox.Show(
                 startupErrorMessage,
                 "Apocalypse Revived Server Info Initialization Error",
@@ -167,6 +169,8 @@ Partial Public Class Form1
 
         SetRoundedCorners(16)
         Await InitializeServerInfoWebView()
+        ' After a failed initialization the window is already closing and CoreWebView2 is Nothing.
+        If ServerInfo.CoreWebView2 Is Nothing Then Return
 
         Dim webview = ServerInfo.CoreWebView2.Settings
         webview.AreDevToolsEnabled = False
@@ -208,7 +212,7 @@ Partial Public Class Form1
 
 
             Try
-                If ServerCapacity.Text.Contains("Error") = True And ServerCapacity.Text = "" Then
+                If ServerCapacity.Text.Contains("Error") = True Or ServerCapacity.Text = "" Then
                 Else
                     My.Computer.Network.DownloadFile("https://cloud.apocalypse-revived.example/download/Z1Patch/gameversion.txt", Application.StartupPath & "\gameversion.txt")
                 End If

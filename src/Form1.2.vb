@@ -132,6 +132,7 @@ Partial Public Class Form1
         path.AddArc(r.X, r.Bottom - d, d, d, 90, 90)
         path.CloseFigure()
         pb.Region = New Region(path)
+        path.Dispose()
 
     End Sub
 
@@ -150,6 +151,7 @@ Partial Public Class Form1
         path.AddArc(r.X, r.Bottom - d, d, d, 90, 90)
         path.CloseFigure()
         Me.Region = New Region(path)
+        path.Dispose()
 
     End Sub
 
@@ -481,7 +483,7 @@ Partial Public Class Form1
         While offset < payloadLength
 
             Dim bytesRead As Integer = pipe.Read(payload, offset, payloadLength - offset)
-            If bytesRead = 0 Then Exit While
+            If bytesRead = 0 Then Return ""
             offset += bytesRead
 
         End While

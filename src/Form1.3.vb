@@ -254,7 +254,7 @@ Partial Public Class Form1
         ' than reread, and WaitGameVersion takes the next step.
         If (My.Computer.FileSystem.FileExists(Application.StartupPath & "\gameversion.txt") = False) Then
             Try
-                If ServerCapacity.Text.Contains("Error") = False Or ServerCapacity.Text <> "" Then
+                If ServerCapacity.Text.Contains("Error") = False And ServerCapacity.Text <> "" Then
                     My.Computer.Network.DownloadFile("https://cloud.ixsanix.co.uk/download/Z1Patch/gameversion.txt", Application.StartupPath & "\gameversion.txt")
                 End If
 

@@ -41,7 +41,7 @@ Partial Public Class Form1
 
         If PlayButton.Text.Contains("Downloading") = True Or PlayButton.Text.Contains("Extracting") = True Or
         PlayButton.Text.Contains("Game Running") = True Or PlayButton.Text.Contains("Launching Game...") = True _
-        Or title.Contains("Server:Offline") = True Or title.Contains("Server:Locked") = True Or PlayButton.Text = "Update" Then
+        Or title.Contains("Server:Locked") = True Or PlayButton.Text = "Update" Then
             If PlayButton.Enabled = False Then
                 If PlayButton.Text = "Update" Then
                     PlayButton.Enabled = True
@@ -265,6 +265,26 @@ Partial Public Class Form1
             WaitCheckForGame.Start()
         End If
     End Sub
+    ''' <summary>
+    ''' The security password and PIN are kept as a salted PBKDF2 hash, "salt:hash" in Base64.
+    ''' </summary>
+    Public Shared Function HashSecret(secret As String, Optional salt As Byte() = Nothing) As String
+        If salt Is Nothing Then
+            salt = New Byte(15) {}
+            Using rng = Security.Cryptography.RandomNumberGenerator.Create()
+                rng.GetBytes(salt)
+            End Using
+        End If
+        Using pbkdf2 As New Security.Cryptography.Rfc2898DeriveBytes(secret, salt, 100000, Security.Cryptography.HashAlgorithmName.SHA256)
+            Return Convert.ToBase64String(salt) & ":" & Convert.ToBase64String(pbkdf2.GetBytes(32))
+        End Using
+    End Function
+
+    Public Shared Function SecretMatches(secret As String, stored As String) As Boolean
+        Dim parts = stored.Split(":"c)
+        Return parts.Length = 2 AndAlso HashSecret(secret, Convert.FromBase64String(parts(0))) = stored
+    End Function
+
     Private Function IsStrongPassword(password As String) As Boolean
         If password.Length < 8 Then Return False
         Dim commonPasswords() As String = {"password",
@@ -316,8 +336,8 @@ Partial Public Class Form1
             MySecurePin.Text = My.Settings.DigitPin
         End If
 
-        My.Settings.SecurityPassword = SecurePassTextBox.Text
-        My.Settings.DigitPin = MySecurePin.Text.ToString()
+        My.Settings.SecurityPassword = HashSecret(SecurePassTextBox.Text)
+        If My.Settings.DigitPin = "" Then My.Settings.DigitPin = HashSecret(MySecurePin.Text)
         My.Settings.Save()
 
         PasswordRequirementPanel.Visible = False
@@ -333,7 +353,7 @@ Partial Public Class Form1
         Dim password As String = ShowPasswordDialog("Enter your current security password to edit it:", "Edit Security Password")
 
         If Not String.IsNullOrWhiteSpace(password) Then
-            If password = My.Settings.SecurityPassword Then
+            If SecretMatches(password, My.Settings.SecurityPassword) Then
                 PasswordRequirementPanel.Visible = True
             Else
                 MsgBox("Incorrect password entered. Access denied.", MsgBoxStyle.Critical, "Access Denied")
@@ -388,10 +408,10 @@ Partial Public Class Form1
     Public Sub PerformLogin()
         Dim password As String = ShowPasswordDialog("Enter your security password to access the settings:", "Security Password Required")
 
-        If password = My.Settings.SecurityPassword Then
+        If SecretMatches(password, My.Settings.SecurityPassword) Then
             KeyGroupBox.Visible = True
             KeyGroupBox.BringToFront()
-        ElseIf password <> My.Settings.SecurityPassword Then
+        Else
             MsgBox("Incorrect security password entered. Access denied.", MsgBoxStyle.Critical, "Access Denied")
         End If
     End Sub

@@ -134,6 +134,7 @@ Partial Public Class Form1
                 Dim encodedGameVersion = System.Uri.EscapeDataString(localGameVersion)
                 AppSettings.Navigate("https://cloud.gamehost.example/download/Z1Patch/appSettings.php?gv=" & encodedGameVersion)
                 ServerErrorPanel.Visible = False
+                ServerInfo.Visible = True
                 GameToolBar.Visible = True
             Catch ex As Exception
                 Debug.WriteLine("Error loading server info: " & ex.Message)
@@ -202,7 +203,7 @@ Partial Public Class Form1
 
         Using validateOwner As New oAuth
             ' GameSpy stays stopped while the sign-in dialog and the library check run, and is
-            ' restarted on both ownership outcomes.
+            ' restarted on both ownership outcomes and when the sign-in is cancelled.
             GameSpy.Stop()
 
             If validateOwner.ShowDialog() = DialogResult.OK AndAlso validateOwner.VerifiedSteamId64 IsNot Nothing Then
@@ -218,6 +219,11 @@ Partial Public Class Form1
                     MsgBox("Sorry you cannot play this game as you don't own it on Steam. If you believe this is an error, please contact support.", MsgBoxStyle.Critical, "Ownership Validation Failed")
                     GameSpy.Start()
                 End If
+            Else
+                GameSpy.Start()
+                PlayButton.Value = "0"
+                PlayButton.Text = ""
+                PlayButton.Refresh()
             End If
         End Using
     End Sub

@@ -119,7 +119,7 @@ Partial Public Class Form1
             End If
 
         Catch ex As Exception
-
+            MessageBox.Show($"Could not patch game files: {ex.Message}")
         End Try
     End Function
 

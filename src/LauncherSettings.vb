@@ -127,7 +127,7 @@ Public Class LauncherSettings
     End Sub
 
     Private Sub FolderBrowserButton_Click(sender As Object, e As EventArgs) Handles FolderBrowserButton.Click
-        Process.Start(My.Settings.gamefolder)
+        If My.Settings.gamefolder <> "" Then Process.Start(My.Settings.gamefolder)
         Me.Close()
     End Sub
 
@@ -147,19 +147,22 @@ Public Class LauncherSettings
                 Else
                     ' A move always goes into an "H1Z1" subfolder of the chosen path, and the old
                     ' location is taken from the text box, not from the setting.
-                    My.Settings.gamefolder = IO.Path.Combine(Form1.FolderBrowserDialog1.SelectedPath, "H1Z1")
-                    My.Settings.Save()
+                    Dim newGameFolder As String = IO.Path.Combine(Form1.FolderBrowserDialog1.SelectedPath, "H1Z1")
                     ' The form is hidden while MoveDirectory shows its own progress dialogs. With
-                    ' UICancelOption.DoNothing, cancelling there does not throw.
+                    ' UICancelOption.DoNothing, cancelling there does not throw: the setting only
+                    ' follows once the old folder is gone.
                     Me.Hide()
-                    My.Computer.FileSystem.MoveDirectory(GameFolderLocation.Text, My.Settings.gamefolder, Microsoft.VisualBasic.FileIO.UIOption.AllDialogs, Microsoft.VisualBasic.FileIO.UICancelOption.DoNothing)
+                    My.Computer.FileSystem.MoveDirectory(GameFolderLocation.Text, newGameFolder, Microsoft.VisualBasic.FileIO.UIOption.AllDialogs, Microsoft.VisualBasic.FileIO.UICancelOption.DoNothing)
                     Me.Show()
+                    If Not IO.Directory.Exists(GameFolderLocation.Text) Then
+                        My.Settings.gamefolder = newGameFolder
+                        My.Settings.Save()
+                    End If
                     GameFolderLocation.Text = My.Settings.gamefolder
                 End If
             End If
         Else
-            Form1.FolderBrowserDialog1.ShowDialog()
-            If String.IsNullOrWhiteSpace(Form1.FolderBrowserDialog1.SelectedPath) Then
+            If Form1.FolderBrowserDialog1.ShowDialog() <> DialogResult.OK OrElse String.IsNullOrWhiteSpace(Form1.FolderBrowserDialog1.SelectedPath) Then
             Else
                 ' Unlike a move, locating stores the chosen folder as it is, with no subfolder
                 ' added.
@@ -219,19 +222,18 @@ Public Class LauncherSettings
     End Sub
 
     ''' <summary>
-    ''' The stored folder is cleared and saved first. A new one is kept only if the dialog returns a
-    ''' non-blank path.
+    ''' The stored folder is cleared and saved first. A new one is kept only if the dialog is
+    ''' confirmed with a non-blank path.
     ''' </summary>
     Private Sub LocateGameFilesToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles LocateGameFilesToolStripMenuItem.Click
         My.Settings.gamefolder = ""
         My.Settings.Save()
         Me.Hide()
-        Form1.FolderBrowserDialog1.ShowDialog()
-        If Not String.IsNullOrWhiteSpace(Form1.FolderBrowserDialog1.SelectedPath) Then
+        If Form1.FolderBrowserDialog1.ShowDialog() = DialogResult.OK AndAlso Not String.IsNullOrWhiteSpace(Form1.FolderBrowserDialog1.SelectedPath) Then
             My.Settings.gamefolder = Form1.FolderBrowserDialog1.SelectedPath
             My.Settings.Save()
             GameFolderLocation.Text = My.Settings.gamefolder
-            Me.Show()
         End If
+        Me.Show()
     End Sub
 End Class

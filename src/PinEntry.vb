@@ -17,7 +17,7 @@ Public Class PinEntry
             MySecurePin.Visible = False
             If requestedAction.Text = "setpin" Then
                 ' Save the pin to the application settings.
-                My.Settings.DigitPin = MySecurePin.Text
+                My.Settings.DigitPin = Form1.HashSecret(MySecurePin.Text)
                 ' Save settings informing the user that the pin has been set successfully.
                 My.Settings.Save()
                 MsgBox("Security pin set successfully!", vbInformation, "Success")
@@ -28,7 +28,7 @@ Public Class PinEntry
                 ' Check if the entered pin matches the master pin stored in application settings.If it does,
                 ' close the form to allow the user to proceed with resetting their password.
                 myMasterPin = My.Settings.DigitPin
-                If MySecurePin.Text = myMasterPin Then
+                If Form1.SecretMatches(MySecurePin.Text, myMasterPin) Then
                     Hide()
                     Form1.PasswordRequirementPanel.Visible = True
                     ' Set focus to the SecurePassTextBox for input.

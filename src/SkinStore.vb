@@ -35,10 +35,10 @@ Public Class SkinStore
     ''' Reports its own errors and never rethrows, so the Load handler can simply await it.
     ''' </summary>
     Private Async Function InitializeStoreView() As Task
+        'Create data folder for the skin store
+        Dim dataFolder As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData), "Apocalypse Revived", "Launcher", "WebView2", "Skin Store")
         'Attempt async code
         Try
-            'Create data folder for the skin store
-            Dim dataFolder As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData), "Apocalypse Revived", "Launcher", "WebView2", "Skin Store")
             'Try to find data folder
             Try
                 'Create folder there if it's missing
@@ -70,7 +70,7 @@ Public Class SkinStore
                 Dim exception = TryCast(ex, COMException)
                 msg &= Environment.NewLine & Environment.NewLine & "HRESULT: 0x" & exception.ErrorCode.ToString("X8")
             End If
-            msg &= Environment.NewLine & Environment.NewLine & "Apocalypse Revived Skin Store data folder:" & Environment.NewLine & Path.Combine({Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData), "Apocalypse Revived", "Launcher", "WebView2", "Skin Store"})
+            msg &= Environment.NewLine & Environment.NewLine & "Apocalypse Revived Skin Store data folder:" & Environment.NewLine & dataFolder
             MessageBox.Show(msg, "Apocalypse Revived Skin Store Initialization Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             ' Cancel lets a ShowDialog caller tell a failed start from a normal close.
             Me.DialogResult = DialogResult.Cancel

@@ -141,8 +141,8 @@ Public Class oAuth
         Return result
     End Function
     Private Async Sub SteamLoginForm_Load(sender As Object, e As EventArgs)
+        Dim webViewDataPath As String = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData), "Apocalypse Revived", "Launcher", "WebView2")
         Try
-            Dim webViewDataPath As String = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData), "Apocalypse Revived", "Launcher", "WebView2")
             ' If the local folder can't be created or its ACL read, the roaming AppData folder is
             ' used instead.
             Try
@@ -176,8 +176,7 @@ Public Class oAuth
                              "HRESULT: 0x" & (comEx.ErrorCode And &HFFFFFFFFL).ToString("X8")
             End If
             errorText &= Environment.NewLine & Environment.NewLine &
-                         "WebView2 data folder:" & Environment.NewLine &
-                         Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData), "Apocalypse Revived", "Launcher", "WebView2")
+                         "WebView2 data folder:" & Environment.NewLine & webViewDataPath
             MessageBox.Show(errorText, "WebView2 Initialization Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             ' A failed start is reported as Cancel, so callers see no login.
             Me.DialogResult = DialogResult.Cancel

@@ -35,15 +35,18 @@ Public Class SecurityPasswordTests
             End Sub)
         Assert.True(WaitFor(Function() TakeBoxes().Any(Function(b) b.StartsWith("Success"))))
         Run(Sub()
-                Assert.Equal("Str0ng!Pass", Settings().SecurityPassword)
-                Assert.Equal("2468", Settings().DigitPin)
+                ' Kept hashed, not as typed.
+                Assert.NotEqual("Str0ng!Pass", Settings().SecurityPassword)
+                Assert.True(Form1.SecretMatches("Str0ng!Pass", Settings().SecurityPassword))
+                Assert.True(Form1.SecretMatches("2468", Settings().DigitPin))
+                Assert.False(Form1.SecretMatches("2469", Settings().DigitPin))
                 Assert.False(Member(main, "PasswordRequirementPanel").Visible)
             End Sub)
     End Sub
 
     <Fact>
     Public Sub EditPasswordAsksForTheCurrentOne()
-        Run(Sub() Settings().SecurityPassword = "Str0ng!Pass")
+        Run(Sub() Settings().SecurityPassword = Form1.HashSecret("Str0ng!Pass"))
         Dim main = MainWindow()
         Run(Sub() Member(main, "PasswordRequirementPanel").Visible = False)
         For Each attempt In {"Wrong!Pass1", "Str0ng!Pass"}
@@ -89,14 +92,14 @@ Public Class PinEntryTests
         Assert.Equal("setpin", Run(Function() Member(Forms(Of PinEntry)(), "requestedAction").Text))
         Type("9753")
         Assert.True(WaitFor(Function() Not Forms(Of PinEntry)().Visible))
-        Assert.Equal("9753", Run(Function() Settings().DigitPin))
+        Assert.True(Form1.SecretMatches("9753", Run(Function() Settings().DigitPin)))
     End Sub
 
     <Fact>
     Public Sub ResetPasswordOpensThePanelOnlyForTheRightPin()
         Dim main = MainWindow()
         Run(Sub() Member(main, "PasswordRequirementPanel").Visible = False)
-        OpenFromForgotPassword("1357")
+        OpenFromForgotPassword(Form1.HashSecret("1357"))
         TakeBoxes()
         Type("1358")
         Assert.True(WaitFor(Function() TakeBoxes().Any(Function(b) b.StartsWith("Error"))))

@@ -127,7 +127,7 @@ Public Class ServerPageTests
                 server.SetValue(main, Text.RegularExpressions.Regex.Replace(server.GetValue(main), "version=[^&]*", "version=" & GetType(Form1).Assembly.GetName().Version.ToString()))
             End Sub)
         Try
-            show("Server:Offline", Sub(d) d("serverState") = "Offline")
+            Assert.Equal("Server Offline", show("Server:Offline", Sub(d) d("serverState") = "Offline"))
             Assert.Equal("Game Server is Offline", pushPlay())
             Run(Sub()
                     Member(main, "PlayButton").Value = 0
@@ -226,6 +226,21 @@ Public Class SteamOwnershipTests
         Assert.Contains("Steam Login: Steam login could not be verified.", TakeBoxes())
         Assert.Null(signIn.VerifiedSteamId64)
     End Sub
+
+    <Fact>
+    Public Sub CancelledSignInRestartsGameSpyAndResetsPlay()
+        Dim main = MainWindow()
+        Override("/openid/login", New JObject From {{"status", 500}, {"body", "down"}})
+        DialogHandler = Sub(dialog)
+                            If TypeOf dialog Is ValidationPopup Then dialog.DialogResult = DialogResult.OK
+                            If TypeOf dialog Is oAuth Then dialog.DialogResult = DialogResult.Cancel
+                        End Sub
+        Run(Sub()
+                Member(main, "PlayButton").Value = 5
+                main.ValidateOwnerShip()
+            End Sub)
+        Assert.True(WaitFor(Function() Member(main, "GameSpy").Enabled AndAlso Member(main, "PlayButton").Value = 0, 10))
+    End Sub
 End Class
 
 Public Class GameDownloadTests
@@ -294,6 +309,11 @@ Public Class AssetPatchTests
             Assert.Equal(File.ReadAllBytes(Path.Combine(ServedAssets, name)), File.ReadAllBytes(Path.Combine(assets, name)))
         Next
         Assert.Equal(Data().Value(Of String)("patchVersion"), File.ReadAllText(Path.Combine(game, "PatchVersion.txt")))
+        ' A failed check is told, not dropped.
+        Override("/ApocalypseRevivedLauncher/PatchVersion.txt", New JObject From {{"status", 500}, {"body", "down"}})
+        TakeBoxes()
+        RunTask(Forms(Of Form1)(), "CheckAndDownloadAssetUpdates")
+        Assert.Contains(TakeBoxes(), Function(b) b.Contains("Could not patch game files"))
     End Sub
 
     <Fact>
