@@ -223,9 +223,10 @@ Public Class LauncherSettings
 
     ''' <summary>
     ''' The stored folder is cleared and saved first. A new one is kept only if the dialog is
-    ''' confirmed with a non-blank path.
+    ''' confirmed with a non-blank path; otherwise the previous one is put back.
     ''' </summary>
     Private Sub LocateGameFilesToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles LocateGameFilesToolStripMenuItem.Click
+        Dim previousFolder As String = My.Settings.gamefolder
         My.Settings.gamefolder = ""
         My.Settings.Save()
         Me.Hide()
@@ -233,6 +234,9 @@ Public Class LauncherSettings
             My.Settings.gamefolder = Form1.FolderBrowserDialog1.SelectedPath
             My.Settings.Save()
             GameFolderLocation.Text = My.Settings.gamefolder
+        Else
+            My.Settings.gamefolder = previousFolder
+            My.Settings.Save()
         End If
         Me.Show()
     End Sub
