@@ -134,7 +134,6 @@ Partial Public Class Form1
                 Dim encodedGameVersion = System.Uri.EscapeDataString(localGameVersion)
                 AppSettings.Navigate("https://cloud.gamehost.example/download/Z1Patch/appSettings.php?gv=" & encodedGameVersion)
                 ServerErrorPanel.Visible = False
-                ServerInfo.Visible = True
                 GameToolBar.Visible = True
             Catch ex As Exception
                 Debug.WriteLine("Error loading server info: " & ex.Message)
