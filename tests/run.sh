@@ -3,7 +3,9 @@
 # under Mono with a display. Ends with "N passed, F failed"; exits non-zero on a failure.
 set -u
 cd "$(dirname "$0")/.."
-[ -n "${DISPLAY:-}" ] || exec xvfb-run -a -s "-screen 0 1600x1000x24" bash "$0" "$@"
+# -noreset: Mono opens the display twice in a row, and an X server that resets when its last client
+# leaves refuses, now and then, the second connection ("Could not open display").
+[ -n "${DISPLAY:-}" ] || exec xvfb-run -a -s "-noreset -screen 0 1600x1000x24" bash "$0" "$@"
 export MONO_IOMAP=all TMPDIR=/tmp LAUNCHER_DATA=/tmp/launcher-data.json
 bash stubs/setup.sh >/tmp/launcher-setup.log 2>&1 || { cat /tmp/launcher-setup.log; exit 1; }
 dotnet build stubs/H1Z1/H1Z1.vbproj -nologo -v q >/tmp/launcher-build.log 2>&1 || { grep -E "error" /tmp/launcher-build.log | sort -u; exit 1; }
@@ -26,9 +28,9 @@ run_tests() {
 }
 # Declining the terms ends the process's message loop (and Mono's async continuations with it), so
 # that test runs in a process of its own.
-# Now and then Mono's first X connection in a run fails ("Could not open display") and the runner
-# dies without results, or (seen once) no HTTPS request of the run reaches the web stand-in and a
-# sign-in dialog waits for ever: such a run is started once more.
+# A runner that dies without results (as on "Could not open display" from a display that resets) or
+# (seen once) one where no HTTPS request reaches the web stand-in and a sign-in dialog waits for ever
+# is started once more.
 for trait in "-notrait /tmp/launcher-tests.xml" "-trait /tmp/launcher-tests-exit.xml"; do
   run_tests $trait
   if [ ! -s "${trait#* }" ] || grep -q "Could not open display" "${trait#* }"; then
