@@ -18,7 +18,7 @@ Public Class Achievement_Tracker
         Timer1.Start()
     End Sub
 
-    Private Sub LogInButton2_Click_1(sender As Object, e As EventArgs) Handles LogInButton2.Click
+    Private Sub LogInButton2_Click(sender As Object, e As EventArgs) Handles LogInButton2.Click
         Achievements.Show()
         If Achievements.Visible = True Then
             If Achievements.WindowState = FormWindowState.Minimized Then
@@ -72,7 +72,7 @@ Public Class Achievement_Tracker
         End If
     End Sub
 
-    Private Sub LogInButton7_Click(sender As Object, e As EventArgs) Handles SkinStoreBtn.Click
+    Private Sub SkinStoreBtn_Click(sender As Object, e As EventArgs) Handles SkinStoreBtn.Click
         If SkinStore.Visible Then
             SkinStore.BringToFront()
         Else

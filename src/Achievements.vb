@@ -18,11 +18,11 @@ Public Class Achievements
             Close()
         End If
     End Sub
-    Private Sub LogInButton1_Click(sender As Object, e As EventArgs) Handles CloseBtn.Click
+    Private Sub CloseBtn_Click(sender As Object, e As EventArgs) Handles CloseBtn.Click
         Me.Close()
     End Sub
 
-    Private Sub LogInButton2_Click(sender As Object, e As EventArgs) Handles RefreshBtn.Click
+    Private Sub RefreshBtn_Click(sender As Object, e As EventArgs) Handles RefreshBtn.Click
         Reward.CoreWebView2.Navigate("https://rewards.example/rewards/achievements?akeycode=" & My.Settings.accountkey & "&lfapp=ApocalypseRevived&method=view&type=achievements")
     End Sub
 
@@ -74,7 +74,7 @@ Public Class Achievements
         End Try
     End Function
 
-    Private Async Sub Rewards_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Async Sub Achievements_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Await InitializeServerInfoWebView()
 
         ' After a failed initialization the form is already closing and CoreWebView2 is still

@@ -10,7 +10,6 @@ Imports System.IO.Pipes
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-    ' ── Achievement notification ───────────────────────────────────────────────
     Private Async Function RunAchievementCheckAsync() As Task
         Dim authKey As String = My.Settings.accountkey
         If String.IsNullOrEmpty(authKey) Then Exit Function

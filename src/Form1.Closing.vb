@@ -53,7 +53,7 @@ Partial Public Class Form1
             SkinStore.Close()
         End If
     End Sub
-    Private Sub WaitForGame_Tick(sender As Object, e As EventArgs) Handles WaitCheckForGame.Tick
+    Private Sub WaitCheckForGame_Tick(sender As Object, e As EventArgs) Handles WaitCheckForGame.Tick
 
         ' Stopping first makes each start of the timer produce a single check.
         WaitCheckForGame.Stop()

@@ -283,26 +283,26 @@ Partial Public Class Form1
             rpc.Initialize()
         End If
         ' Skip unnecessary work
-        If lastRpcRunningState = runngstate Then
+        If lastRpcRunningState = runningState Then
             Exit Sub
         End If
-        If runngstate = "IN:LAUNCHER:IDLE" Then
+        If runningState = "IN:LAUNCHER:IDLE" Then
 
 
             rpcDetails = "Preparing Survival Tactics"
             rpcstate = "Browsing Launcher"
 
-        ElseIf runngstate = "IN:LAUNCHER:LAUNCHING" Then
+        ElseIf runningState = "IN:LAUNCHER:LAUNCHING" Then
 
 
             rpcDetails = "Launching Game"
             rpcstate = "Preparing to play"
 
-        ElseIf runngstate = "IN:GAME:PLAYING" Then
+        ElseIf runningState = "IN:GAME:PLAYING" Then
 
             rpcDetails = "In Game"
             rpcstate = "Playing"
-        ElseIf runngstate = "IN:LAUNCHER:INSTALLING" Then
+        ElseIf runningState = "IN:LAUNCHER:INSTALLING" Then
             rpcDetails = "Installing H1Z1:Just Survive"
             rpcstate = "Installing"
         Else
@@ -323,7 +323,7 @@ Partial Public Class Form1
         Dim presence = rpcText ' your RichPresence object
 
         rpc.SetPresence(presence)
-        lastRpcRunningState = runngstate
+        lastRpcRunningState = runningState
     End Sub
 
 
@@ -421,7 +421,7 @@ Partial Public Class Form1
         System.Diagnostics.Process.Start("https://discord.gg/exampleinvite")
     End Sub
 
-    Private Sub LogInButtonWithProgress1_Click(sender As Object, e As EventArgs) Handles PlayButton.Click
+    Private Sub PlayButton_Click(sender As Object, e As EventArgs) Handles PlayButton.Click
         PlayButtonPush()
     End Sub
 
@@ -464,7 +464,7 @@ Partial Public Class Form1
             Exit Sub
         End If
         ' The state is set before StartRPC so Discord shows "Launching Game" during the launch.
-        runngstate = "IN:LAUNCHER:LAUNCHING"
+        runningState = "IN:LAUNCHER:LAUNCHING"
 
         StartRPC()
 

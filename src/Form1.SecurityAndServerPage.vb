@@ -17,7 +17,7 @@ Partial Public Class Form1
                 PlayButton.Enabled = True
                 PlayButton.Refresh()
             Else
-                runngstate = "IN:LAUNCHER:LAUNCHING"
+                runningState = "IN:LAUNCHER:LAUNCHING"
                 StartRPC()
                 LetsPlay.Start()
             End If
@@ -170,7 +170,7 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub ToolStripButton1_Click(sender As Object, e As EventArgs) Handles DiscordButton.Click
+    Private Sub DiscordButton_Click(sender As Object, e As EventArgs) Handles DiscordButton.Click
         Dim url As String = "https://discord.gg/ExampleInvite"
         Process.Start(url)
     End Sub
@@ -260,7 +260,7 @@ Partial Public Class Form1
             End If
 
         ElseIf PlayButton.Text = "Play" Then
-            runngstate = "IN:LAUNCHER:IDLE"
+            runningState = "IN:LAUNCHER:IDLE"
             StartRPC()
             WaitCheckForGame.Start()
         End If
@@ -423,7 +423,7 @@ Partial Public Class Form1
         Application.Restart()
     End Sub
 
-    Private Sub PictureBox2_Click_1(sender As Object, e As EventArgs) Handles SettingsCog.Click
+    Private Sub SettingsCog_Click(sender As Object, e As EventArgs) Handles SettingsCog.Click
         LauncherSettings.Show()
     End Sub
 
@@ -467,7 +467,7 @@ Partial Public Class Form1
     End Sub
 
 
-    Private Sub ServerCapacity_TextChanged_1(sender As Object, e As EventArgs) Handles ServerCapacity.TextChanged
+    Private Sub ServerCapacity_TextChanged(sender As Object, e As EventArgs) Handles ServerCapacity.TextChanged
 
         If ServerCapacity.Text.Contains("Error") Then
             ServerErrorPanel.Visible = True
@@ -493,7 +493,7 @@ Partial Public Class Form1
         ServerOptionsStrip.Location = New Point(1233, 42)
     End Sub
 
-    Private Sub PictureBox2_MouseEnter(sender As Object, e As EventArgs) Handles BugButton.MouseEnter
+    Private Sub BugButton_MouseEnter(sender As Object, e As EventArgs) Handles BugButton.MouseEnter
         BugButton.BackgroundImage = My.Resources.bug_icon_1
     End Sub
 

@@ -20,7 +20,7 @@ Partial Public Class Form1
     Dim capacity As String = primaryServer & "/capacity.php"
     Dim adduser As String = primaryServer & "/Increment.php"
     Dim removeuser As String = primaryServer & "/RemoveIncrement.php"
-    Dim runngstate As String = "IN_LAUNCHER:IDLE"
+    Dim runningState As String = "IN_LAUNCHER:IDLE"
     Dim ServerAddress As String = ""
     Dim lastRpcRunningState As String = ""
     Dim serverInfoWebViewInitialized As Boolean = False

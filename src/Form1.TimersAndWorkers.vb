@@ -619,7 +619,7 @@ Partial Public Class Form1
 
                 Me.DiscordRPC.Stop()
                 rpc.ClearPresence()
-                runngstate = "IN:LAUNCHER:IDLE"
+                runningState = "IN:LAUNCHER:IDLE"
 
                 lastRpcRunningState = ""
                 StartRPC()

@@ -30,7 +30,7 @@ Partial Public Class Form1
                 My.Settings.Save()
                 LauncherSettings.GameFolderLocation.Text = My.Settings.gamefolder
 
-                runngstate = "IN:LAUNCHER:INSTALLING"
+                runningState = "IN:LAUNCHER:INSTALLING"
                 StartRPC()
                 ContinueInstallation()
             End If

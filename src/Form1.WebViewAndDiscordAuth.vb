@@ -205,7 +205,7 @@ Partial Public Class Form1
 
         PasswordRequirementPanel.Location = New Point(412, 690)
 
-        runngstate = "IN:LAUNCHER:IDLE"
+        runningState = "IN:LAUNCHER:IDLE"
         StartRPC()
 
         If My.Computer.FileSystem.FileExists(Application.StartupPath & "\gameversion.txt") = False Then

@@ -44,7 +44,7 @@ Public Class LauncherSettings
     ''' This only recolours the two exact strings set in Load; any other text keeps its current
     ''' colour.
     ''' </summary>
-    Private Sub LogInLabel3_TextChanged(sender As Object, e As EventArgs) Handles ValidationText.TextChanged
+    Private Sub ValidationText_TextChanged(sender As Object, e As EventArgs) Handles ValidationText.TextChanged
         If ValidationText.Text = "Validated" Then
             ValidationText.ForeColor = Color.ForestGreen
         ElseIf ValidationText.Text = "Not Validated" Then

@@ -55,7 +55,7 @@ Public Class PinEntry
     End Sub
     ' Append the clicked button's tag to the MySecurePin label text, so that digits are always
     ' in order left to right.
-    Private Sub LogInButton1_Click(sender As Object, e As EventArgs) Handles Btn0.Click
+    Private Sub Btn0_Click(sender As Object, e As EventArgs) Handles Btn0.Click
         ' If the pin already has 4 digits, then do nothing, otherwise append the Btn0 tag to the MySecurePin label text.
         If MySecurePin.Text.Length = 4 Then
             Exit Sub

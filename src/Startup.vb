@@ -85,7 +85,7 @@ Public Class Startup
     ''' <summary>
     ''' One-shot 500 ms delay before the bar appears and starts.
     ''' </summary>
-    Private Sub Timer2_Tick(sender As Object, e As EventArgs) Handles TimerWait.Tick
+    Private Sub TimerWait_Tick(sender As Object, e As EventArgs) Handles TimerWait.Tick
         TimerWait.Stop()
         LogInProgressBar1.Visible = True
         Me.Timer1.Start() 'Begin Progress Bar timer
