@@ -74,6 +74,9 @@ Module Program
 
         DiscordStandIn.Start()
 
+        ' Each connection blocks a pool thread while it is served, and Mono adds pool threads slowly
+        ' (on two cores, 8 idle connections held a request back for 7 seconds).
+        Threading.ThreadPool.SetMinThreads(64, 64)
         Dim listener As New TcpListener(IPAddress.Loopback, 443)
         listener.Start()
         Console.WriteLine("Web stand-in listening on https://127.0.0.1:443, data: " & DataFile)
